@@ -49,7 +49,7 @@ Public Class Form1
                     TerminateAllNotSafe()
             End Select
             If (startButtonState <> 0) And (State1 <> 0) And (State2 <> 0) Then TerminateActiveProcess() : startButtonState = 0
-            startButtonState = State1
+            If State2 = 0 Then startButtonState = State1
         Catch ex As Exception
             Log("Error: " & ex.Message.ToString)
         End Try
@@ -75,9 +75,7 @@ Public Class Form1
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\UTP.txt") Then
             Dim sFile As String = Application.StartupPath & "\UTP.txt"
             Dim sInFile As String = File.Read(sFile)
-            If sInFile.IndexOf(vbNewLine) <> -1 Then
-                sSafeProcessNames = sInFile.Split(Chr(13))
-            End If
+            sSafeProcessNames = Split(sInFile, vbNewLine)
         End If
     End Sub
 

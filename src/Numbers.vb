@@ -1,0 +1,3 @@
+Public Class Numbers
+
+End Class
