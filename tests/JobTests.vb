@@ -10,31 +10,26 @@ Public Class JobTests
         Program.Forms.Form1 = Nothing
     End Sub
 
-    ' Starts the program's main form as My.Application does, so that Form1_Load runs.
-    Private Function Start() As Form1
-        Start = New Form1
-        Start.Show()
-    End Function
-
     <Theory>
     <InlineData("svchost")>
     <InlineData("svchost", "explorer")>
     Public Sub SavedUtpListComesBackAtNextStart(ByVal ParamArray names() As String)
-        Start().Dispose()
+        ReDim sSafeProcessNames(0)
         Dim f2 As New Form2
         f2.Show()
-        f2.List1.Items.Clear()
         f2.List1.Items.AddRange(names)
         f2.Button3.PerformClick()
         f2.Dispose()
         sSafeProcessNames = Nothing
-        Start().Dispose()
+        Dim f1 As New Form1 ' a new start: showing it runs Form1_Load
+        f1.Show()
+        f1.Dispose()
         Assert.Equal(names, sSafeProcessNames)
     End Sub
 
     <Fact>
     Public Sub UtpListAddIgnoresEmptyFieldAndDeleteRemoves()
-        sSafeProcessNames = New String() {Nothing}
+        ReDim sSafeProcessNames(0)
         Dim f2 As New Form2
         f2.Show()
         f2.TextBox1.Text = "  "
@@ -57,13 +52,18 @@ Public Class JobTests
         Assert.Contains("a line", Program.Forms.Form1.List1.Items.Cast(Of String))
     End Sub
 
+    ' Shift+Pause, held for many of Form1's timer ticks, ends the focused window's process and nothing after it.
     <Fact>
-    Public Sub TerminateActiveProcessEndsTheFocusedWindowsProcess()
+    Public Sub ShiftPauseEndsTheFocusedWindowsProcessOnce()
+        Dim lines = Program.Forms.Form1.List1.Items
         Dim p As Process = Process.Start("xmessage", "focused")
-        Process.Start("xdotool", "search --sync --name ^xmessage$ windowfocus --sync").WaitForExit()
-        TerminateActiveProcess()
-        Assert.True(p.WaitForExit(5000))
-        Assert.Contains("Terminated xmessage", Program.Forms.Form1.List1.Items.Cast(Of String))
+        Process.Start("xdotool", "search --sync --name ^xmessage$ windowfocus --sync keydown shift sleep 0.2 keydown Pause sleep 0.5 keyup Pause shift")
+        Dim until As Date = Now.AddSeconds(3)
+        Do While Now < until
+            Application.DoEvents()
+        Loop
+        Assert.True(p.HasExited)
+        Assert.Equal(New String() {"Terminated xmessage"}, lines.Cast(Of String).Where(Function(l) l.StartsWith("Terminated")))
     End Sub
 
     <Fact>
