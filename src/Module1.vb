@@ -26,9 +26,10 @@ Module Module1
     End Sub
 
     Public Sub TerminateAllNotSafe()
+        Dim iOwnId As Integer = Process.GetCurrentProcess.Id
         For Each p As Process In Process.GetProcesses
             Try
-                If Array.IndexOf(sSafeProcessNames, p.ProcessName) = -1 And p.Id <> Process.GetCurrentProcess.Id Then
+                If Array.IndexOf(sSafeProcessNames, p.ProcessName) = -1 And p.Id <> iOwnId Then
                     p.Kill()
                     Log("Terminated " & p.ProcessName)
                 End If
