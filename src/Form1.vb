@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Public Class Form1
 
     <DllImport("user32")> _
-    Private Shared Function GetAsyncKeyState(ByVal vKey As Long) As Integer
+    Private Shared Function GetAsyncKeyState(ByVal vKey As Integer) As Integer
     End Function
     Dim startButtonState As Integer
     Dim startHoldCount As Integer

@@ -20,7 +20,7 @@ static int is_down(const char *keys, KeySym sym)
 }
 
 /* Shift &H10, Pause &H13, End &H23: the high bit is set while the key is down. */
-int GetAsyncKeyState(long vKey)
+int GetAsyncKeyState(int vKey)
 {
     char keys[32];
     if (!open_display())
