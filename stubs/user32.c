@@ -53,9 +53,11 @@ unsigned GetWindowThreadProcessId(Window window, unsigned *pid)
     *pid = 0;
     if (window > PointerRoot && open_display()
         && XResQueryClientIds(display, 1, &spec, &count, &values) == Success) {
-        for (long i = 0; i < count; i++)
-            if (XResGetClientPid(&values[i]) > 0)
-                *pid = XResGetClientPid(&values[i]);
+        for (long i = 0; i < count; i++) {
+            pid_t client = XResGetClientPid(&values[i]);
+            if (client > 0)
+                *pid = client;
+        }
         XResClientIdsDestroy(count, values);
     }
     return *pid;
