@@ -74,7 +74,7 @@ Public Class Form1
         ReDim sSafeProcessNames(0)
         If My.Computer.FileSystem.FileExists(Application.StartupPath & "\UTP.txt") Then
             Dim sFile As String = Application.StartupPath & "\UTP.txt"
-            Dim sInFile As String = File.Read(sFile)
+            Dim sInFile As String = File.ReadAllText(sFile)
             sSafeProcessNames = Split(sInFile, vbNewLine)
         End If
     End Sub

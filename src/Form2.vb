@@ -23,7 +23,7 @@ Public Class Form2
             End If
         Next
         Dim sFile As String = Application.StartupPath & "\UTP.txt"
-        File.Write(sFile, sFullList)
+        File.WriteAllText(sFile, sFullList)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
