@@ -51,7 +51,7 @@ Public Class Form1
             If (startButtonState <> 0) And (State1 <> 0) And (State2 <> 0) Then TerminateActiveProcess() : startButtonState = 0
             If State2 = 0 Then startButtonState = State1
         Catch ex As Exception
-            Log("Error: " & ex.Message.ToString)
+            Log("Error: " & ex.Message)
         End Try
     End Sub
 
