@@ -14,9 +14,9 @@ Public Class Form1
             Dim State1 As Integer 'Next 3 lines declare variables that will be used in the function, you're probably already familiar with them, or can guess what they do.
             Dim State2 As Integer
             Dim State3 As Integer
-            State1 = GetAsyncKeyState(&H10)
-            State2 = GetAsyncKeyState(&H13)
-            State3 = GetAsyncKeyState(&H23) 'End will be key number 0x23
+            State1 = GetAsyncKeyState(Keys.ShiftKey)
+            State2 = GetAsyncKeyState(Keys.Pause)
+            State3 = GetAsyncKeyState(Keys.End) 'End will be key number 0x23
 
             If (State1 <> 0) And (State3 <> 0) Then
                 startHoldCount += 1
