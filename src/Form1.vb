@@ -11,14 +11,14 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
-            Dim State1 As Integer 'Next 3 lines declare variables that will be used in the function, you're probably already familiar with them, or can guess what they do.
-            Dim State2 As Integer
-            Dim State3 As Integer
-            State1 = GetAsyncKeyState(Keys.ShiftKey)
-            State2 = GetAsyncKeyState(Keys.Pause)
-            State3 = GetAsyncKeyState(Keys.End) 'End will be key number 0x23
+            Dim ShiftState As Integer 'Next 3 lines declare variables that will be used in the function, you're probably already familiar with them, or can guess what they do.
+            Dim PauseState As Integer
+            Dim EndState As Integer
+            ShiftState = GetAsyncKeyState(Keys.ShiftKey)
+            PauseState = GetAsyncKeyState(Keys.Pause)
+            EndState = GetAsyncKeyState(Keys.End) 'End will be key number 0x23
 
-            If (State1 <> 0) And (State3 <> 0) Then
+            If (ShiftState <> 0) And (EndState <> 0) Then
                 startHoldCount += 1
             Else
                 startHoldCount = 0
@@ -48,8 +48,8 @@ Public Class Form1
                     startHoldCount = 0
                     TerminateAllNotSafe()
             End Select
-            If (startButtonState <> 0) And (State1 <> 0) And (State2 <> 0) Then TerminateActiveProcess() : startButtonState = 0
-            If State2 = 0 Then startButtonState = State1
+            If (startButtonState <> 0) And (ShiftState <> 0) And (PauseState <> 0) Then TerminateActiveProcess() : startButtonState = 0
+            If PauseState = 0 Then startButtonState = ShiftState
         Catch ex As Exception
             Log("Error: " & ex.Message)
         End Try
