@@ -62,7 +62,7 @@ Partial Class Form1
         'NIMenu
         '
         Me.NIMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.conShowLog, Me.conTrusted, Me.conExit})
-        Me.NIMenu.Name = "Menu"
+        Me.NIMenu.Name = "NIMenu"
         Me.NIMenu.Size = New System.Drawing.Size(153, 92)
         Me.NIMenu.Text = "Active Process Killer"
         '
