@@ -72,6 +72,7 @@ Public Class JobTests
         sSafeProcessNames = Process.GetProcesses.Select(Function(p) p.ProcessName).Where(Function(n) n <> own).Concat({"tail"}).ToArray
         Dim listed As Process = Process.Start("tail", "-f /dev/null")
         Dim unlisted As Process = Process.Start("sleep", "60")
+        Threading.Thread.Sleep(500) ' until both have left mono's fork for their own program
         TerminateAllNotSafe()
         Assert.True(unlisted.WaitForExit(5000))
         Assert.False(listed.HasExited)
